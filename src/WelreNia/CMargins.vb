@@ -1,0 +1,55 @@
+Namespace WelreNia
+<Serializable()> _
+Public Class CMargins
+
+#Region " Private Declarations "
+	''' <summary>
+	''' Unlike CLocation, margins return exactly what was set, with no clamping. All start at 0
+	''' until CAppSettings sets them to 80.
+	''' </summary>
+	Private _intTop As Integer = 0
+	Private _intBottom As Integer = 0
+	Private _intLeft As Integer = 0
+	Private _intRight As Integer = 0
+#End Region
+
+#Region " Public Properties "
+	Public Property Top() As Integer
+		Get
+			Return _intTop
+		End Get
+		Set(ByVal Value As Integer)
+			_intTop = Value
+		End Set
+	End Property
+
+	Public Property Bottom() As Integer
+		Get
+			Return _intBottom
+		End Get
+		Set(ByVal Value As Integer)
+			_intBottom = Value
+		End Set
+	End Property
+
+	Public Property Left() As Integer
+		Get
+			Return _intLeft
+		End Get
+		Set(ByVal Value As Integer)
+			_intLeft = Value
+		End Set
+	End Property
+
+	Public Property Right() As Integer
+		Get
+			Return _intRight
+		End Get
+		Set(ByVal Value As Integer)
+			_intRight = Value
+		End Set
+	End Property
+#End Region
+
+End Class
+End Namespace
