@@ -65,7 +65,7 @@ Partial Class About
         '
         'PictureBox3
         '
-        Me.PictureBox3.Image = My.Resources.Resources.tornerixlogo
+        Me.PictureBox3.Image = My.Resources.Resources.schoohousetechlogo
         Me.PictureBox3.Location = New System.Drawing.Point(361, 168)
         Me.PictureBox3.Name = "PictureBox3"
         Me.PictureBox3.Size = New System.Drawing.Size(125, 76)

@@ -258,7 +258,7 @@ Public Class ActivitySettings
             '        raise the change event if the settings are
             '        different from the current values
             Workspace.FontToolStripComboBox.Text = Me.CardPageFont.Name
-            Workspace.FontToolStripComboBox.Text = CStr(Me.CardPageFont.Size)
+            Workspace.FontSizeToolStripComboBox.Text = CStr(Me.CardPageFont.Size)
             ' For the card page, the style also sets the toolbar Bold/Italic buttons. The
             ' call-page style below does not touch the toolbar.
             Select Case Me.CardPageFont.Style

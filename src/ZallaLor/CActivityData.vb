@@ -96,7 +96,7 @@ Namespace ZallaLor
     Public Sub ApplySettings(activity As Activity)
         With activity
             Workspace.FontToolStripComboBox.Text = CardPageFontName
-            Workspace.FontToolStripComboBox.Text = CStr(CardPageFontSize)
+            Workspace.FontSizeToolStripComboBox.Text = CStr(CardPageFontSize)
             Dim style As FontStyle
             Select Case CardPageFontStyle
                 Case "Bold"

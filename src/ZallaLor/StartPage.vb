@@ -89,7 +89,7 @@ Public Class StartPage
     '/// <summary>
     '/// Go to the website
     '/// </summary>
-    Private Shared Sub LinkToWebsite()
+    Friend Shared Sub LinkToWebsite()
 
         Try
             'Launch Webpage.
@@ -108,7 +108,7 @@ Public Class StartPage
     '/// <summary>
     '/// Links to the forums
     '/// </summary>
-    Private Shared Sub LinkToForums()
+    Friend Shared Sub LinkToForums()
 
         Try
             'Launch Webpage.

@@ -153,7 +153,7 @@ Module Utilities
         Dim strAppDataFolder As String = String.Empty
         Try
             Dim applicationDataFolder As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
-            strAppDataFolder = applicationDataFolder & "\Jalbebex Technologies\WelreNia"
+            strAppDataFolder = applicationDataFolder & "\Brightpath Software\WelreNia"
             If Not System.IO.Directory.Exists(strAppDataFolder) Then
                 System.IO.Directory.CreateDirectory(strAppDataFolder)
             End If

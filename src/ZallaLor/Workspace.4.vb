@@ -4,11 +4,6 @@ Partial Class Workspace
 
 #Region "GENERATION VARIABLES"
 
-    ''' <summary>
-    ''' Must be assigned before ChangeToolStripIconSizes runs, because that method reads
-    ''' LargeToolStripIcons from it with no Nothing check.
-    ''' </summary>
-    Public Property AppSettings As AppSettings
 
 #End Region
 

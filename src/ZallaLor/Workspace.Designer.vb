@@ -29,8 +29,8 @@ Partial Class Workspace
     Friend WithEvents IndexToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SearchToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem8 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ZallaLornologiesOnlineToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ZallaLornologiesCommunityForumsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ValriTecOnlineToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ValriTecCommunityForumsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem10 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents NewCustomToolStripButton As System.Windows.Forms.ToolStripButton
