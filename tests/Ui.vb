@@ -8,7 +8,7 @@ Imports System.Threading
 Friend Module Ui
 
     Private _control As Control
-    Private _answers As New Queue(Of DialogResult)
+    Private _answers As New Queue(Of Action(Of Form))
     Public ReadOnly DialogsShown As New List(Of String)
 
     Private Sub StartThread()
@@ -31,21 +31,26 @@ Friend Module Ui
         ready.WaitOne()
     End Sub
 
-    ''' <summary>Closes the newest modal dialog with the next queued answer.</summary>
+    ''' <summary>Hands the newest modal dialog to the next queued answer.</summary>
     Private Sub AnswerDialog(ByVal sender As Object, ByVal e As EventArgs)
         If _answers.Count = 0 Then Return
+        Dim newest As Form = Nothing
         For Each objForm As Form In Application.OpenForms
-            If objForm.Modal Then
-                DialogsShown.Add(objForm.GetType().Name & ": " & objForm.Text)
-                objForm.DialogResult = _answers.Dequeue()
-                Return
-            End If
+            If objForm.Modal AndAlso objForm.Visible Then newest = objForm
         Next
+        If newest Is Nothing Then Return
+        DialogsShown.Add(newest.GetType().Name & ": " & newest.Text)
+        _answers.Dequeue()(newest)
     End Sub
 
     ''' <summary>The next modal dialog is closed with this result.</summary>
     Public Sub Answer(ByVal result As DialogResult)
-        _answers.Enqueue(result)
+        Act(Sub(dialog) dialog.DialogResult = result)
+    End Sub
+
+    ''' <summary>The next modal dialog is handed to this action, which must close it.</summary>
+    Public Sub Act(ByVal action As Action(Of Form))
+        _answers.Enqueue(action)
     End Sub
 
     ''' <summary>Runs the action on the forms' thread and passes on what it throws.</summary>

@@ -72,8 +72,8 @@ Public Class EditModeActivity
         End If
 
         ' Pages must exist before page data is loaded into them, and must be shown before the page
-        ' size is refreshed.
-        BuildPages(ActivityUI.ActivityLayoutSettings)
+        ' size is refreshed. With no card layout (a file that could not be read) no pages are built.
+        If Not BuildPages(ActivityUI.ActivityLayoutSettings) Then Exit Sub
         LoadPageData(ActivityUI.ActivityLayoutSettings)
         ShowDocument(ActivityUI.PictureBoxPage)
         RefreshPageSize()

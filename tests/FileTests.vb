@@ -1,0 +1,123 @@
+Imports System.Drawing.Printing
+
+''' <summary>The File menu: save, open, close and print.</summary>
+Public Class FileTests
+
+    Private Shared Function TempFile(ByVal extension As String) As String
+        Return Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & extension)
+    End Function
+
+    Private Shared Function Items(ByVal objActivity As Activity) As List(Of String)
+        Dim texts As New List(Of String)
+        For Each column As CDataColumn In objActivity.DataColumns
+            texts.Add(column.ColumnHeader)
+            For Each item As CDataItem In column.DataItems
+                texts.Add(item.Question & "|" & item.Answer)
+            Next
+        Next
+        Return texts
+    End Function
+
+    <Fact>
+    Public Sub SavedFileOpensAgainWithTheSameContent()
+        Dim objWorkspace As Workspace = Ui.Workspace()
+        Dim saved As Activity = ActivityTreeTests.OpenFromTree("Number Recognition")
+        Dim filePath As String = TempFile(".bng")
+        Ui.Run(Sub()
+                   With saved.AcquireActivityLayoutSettings()
+                       .TextBoxHeader.Text = "Room 12"
+                       .ComboBoxCardLayout.SelectedIndex = .ComboBoxCardLayout.Items.Count - 1
+                   End With
+                   saved.SaveActivityData(filePath)
+                   objWorkspace.OpenWithFile(filePath)
+               End Sub)
+
+        Dim opened As Activity = objWorkspace.ActiveActivity
+        Assert.IsType(Of EditModeActivity)(opened)
+        Assert.Equal(Path.GetFileName(filePath), opened.ActivityTitle)
+        Assert.False(opened.ActivityIsDirty)
+        Assert.Equal(Items(saved), Items(opened))
+        Assert.Equal("Room 12", opened.AcquireActivityLayoutSettings().TextBoxHeader.Text)
+        Assert.Equal(saved.AcquireActivityLayoutSettings().ComboBoxCardLayout.Text, opened.AcquireActivityLayoutSettings().ComboBoxCardLayout.Text)
+        Assert.Equal("Room 12", opened.Document.Pages(0).Header.Text)
+    End Sub
+
+    <Fact>
+    Public Sub FileThatIsNotABingoDocumentIsRefused()
+        Dim objWorkspace As Workspace = Ui.Workspace()
+        Dim filePath As String = TempFile(".bng")
+        File.WriteAllText(filePath, "not a bingo document")
+        Dim shown As Integer = Ui.DialogsShown.Count
+        Ui.Answer(DialogResult.OK)
+        Ui.Run(Sub() objWorkspace.OpenWithFile(filePath))
+        Assert.Equal(shown + 1, Ui.DialogsShown.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ClosingAChangedTabAsksFirst()
+        Dim objWorkspace As Workspace = Ui.Workspace()
+        Dim objActivity As Activity = ActivityTreeTests.OpenFromTree("Custom")
+        Dim tabs As Integer = objWorkspace.TabControl.TabPages.Count
+        Dim shown As Integer = Ui.DialogsShown.Count
+        Assert.True(objActivity.ActivityIsDirty)
+
+        ' Cancel keeps the tab and its activity.
+        Ui.Answer(DialogResult.Cancel)
+        Ui.Run(Sub() objWorkspace.CloseToolStripMenuItem.PerformClick())
+        Assert.Equal(tabs, objWorkspace.TabControl.TabPages.Count)
+        Assert.Contains(objActivity, objWorkspace.Activities)
+
+        ' No closes it without saving.
+        Ui.Answer(DialogResult.No)
+        Ui.Run(Sub() objWorkspace.CloseToolStripMenuItem.PerformClick())
+        Assert.Equal(tabs - 1, objWorkspace.TabControl.TabPages.Count)
+        Assert.DoesNotContain(objActivity, objWorkspace.Activities)
+        Assert.Equal(shown + 2, Ui.DialogsShown.Count)
+    End Sub
+
+    ''' <summary>Prints the activity through the Print command into page images.</summary>
+    Private Shared Function PrintedPages(ByVal name As String) As List(Of Bitmap)
+        Dim objWorkspace As Workspace = Ui.Workspace()
+        Dim objActivity As Activity = ActivityTreeTests.OpenFromTree(name)
+        Dim preview As New PreviewPrintController
+        Dim pages As New List(Of Bitmap)
+        Ui.Run(Sub()
+                   objActivity.Document.MyPrintDoc.PrintController = preview
+                   If name <> "Roman Numerals" Then Ui.Answer(DialogResult.OK) ' the evaluation notice
+                   Ui.Answer(DialogResult.OK) ' the print dialog
+                   objWorkspace.PrintToolStripMenuItem.PerformClick()
+                   For Each info As PreviewPageInfo In preview.GetPreviewPageInfo()
+                       pages.Add(New Bitmap(info.Image))
+                   Next
+               End Sub)
+        Return pages
+    End Function
+
+    ''' <summary>
+    ''' The banner is large dim grey text; other text leaves only a few dim grey edge pixels.
+    ''' </summary>
+    Private Shared Function BannerPixels(ByVal page As Bitmap) As Integer
+        Dim count As Integer
+        For x As Integer = 0 To page.Width - 1 Step 2
+            For y As Integer = 0 To page.Height - 1 Step 2
+                If page.GetPixel(x, y).ToArgb() = Color.DimGray.ToArgb() Then count += 1
+            Next
+        Next
+        Return count
+    End Function
+
+    <Fact>
+    Public Sub TrialPrintsCarryTheBannerExceptRomanNumerals()
+        Dim bingoPages As List(Of Bitmap) = PrintedPages("Traditional Bingo")
+        Assert.True(GlobalVariables.MyGlobalVariables.PrintWithBanner)
+        Assert.Contains("FormEvaluation", String.Join(",", Ui.DialogsShown))
+        Assert.NotEmpty(bingoPages)
+        Assert.All(bingoPages, Sub(page) Assert.True(BannerPixels(page) > 500))
+
+        Dim romanPages As List(Of Bitmap) = PrintedPages("Roman Numerals")
+        Assert.False(GlobalVariables.MyGlobalVariables.PrintWithBanner)
+        Assert.NotEmpty(romanPages)
+        Assert.All(romanPages, Sub(page) Assert.True(BannerPixels(page) < 500))
+    End Sub
+
+End Class
