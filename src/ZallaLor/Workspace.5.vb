@@ -125,7 +125,6 @@ Partial Friend Class Workspace
         ' Page setup needs a printer driver, so it is skipped with a message when none is installed.
         If Utilities.PrinterInstalled Then
             ActiveActivity.Document.PageSetup()
-            ActiveActivity.RefreshPageSize()
             MenuUpdate()
         Else
             MessageBox.Show(My.Resources.stringPrinterDriverMustBeInstalled, My.Resources.stringPageSetup, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, Utilities.GetMessageBoxOptions)
