@@ -107,6 +107,15 @@ Public Class FileTests
     End Function
 
     <Fact>
+    Public Sub StandardPapersReportedAsCustomGetTheirKind()
+        Dim settings As New PrinterSettings
+        PrintAdjust.FixPrinterSettings(settings)
+        Dim a4 As PaperSize = settings.PaperSizes.Cast(Of PaperSize)().First(Function(paper) paper.PaperName = "A4")
+        Assert.Equal(PaperKind.A4, a4.Kind)
+        Assert.Contains(settings.PaperSizes.Cast(Of PaperSize)(), Function(paper) paper.Kind = PaperKind.Custom)
+    End Sub
+
+    <Fact>
     Public Sub TrialPrintsCarryTheBannerExceptRomanNumerals()
         Dim bingoPages As List(Of Bitmap) = PrintedPages("Traditional Bingo")
         Assert.True(GlobalVariables.MyGlobalVariables.PrintWithBanner)

@@ -7,17 +7,14 @@ Namespace ZallaLor
 Module PrintAdjust
 
     ''' <summary>
-    ''' A printer name that no longer names an installed printer is set back to the default
-    ''' printer, and a custom default paper size is replaced by the printer's first standard size,
-    ''' since the page layout supports no custom paper.
+    ''' Some printer drivers report standard papers such as A4 as custom sizes, which the page
+    ''' layout refuses. Each paper whose name is that of a standard paper kind gets that kind.
     ''' </summary>
     Public Sub FixPrinterSettings(ByVal printerSettings As PrinterSettings)
-        If Not printerSettings.IsValid Then printerSettings.PrinterName = New PrinterSettings().PrinterName
-        If printerSettings.DefaultPageSettings.PaperSize.Kind <> PaperKind.Custom Then Exit Sub
         For Each objPaperSize As PaperSize In printerSettings.PaperSizes
-            If objPaperSize.Kind <> PaperKind.Custom Then
-                printerSettings.DefaultPageSettings.PaperSize = objPaperSize
-                Exit Sub
+            Dim strKind As String = objPaperSize.PaperName.Replace(" ", "")
+            If objPaperSize.Kind = PaperKind.Custom AndAlso [Enum].IsDefined(GetType(PaperKind), strKind) Then
+                objPaperSize.RawKind = CInt([Enum].Parse(GetType(PaperKind), strKind))
             End If
         Next
     End Sub
