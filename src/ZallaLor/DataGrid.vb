@@ -21,7 +21,6 @@ Public Class DataGrid
 		'This call is required by the Windows Form Designer.
 		InitializeComponent()
 		'Add any initialization after the InitializeComponent() call
-		GetDialogSettings()
 		ChangeToolStripIconSizes()
 
 	End Sub
@@ -90,6 +89,7 @@ Public Class DataGrid
 #Region " Form Events and Methods "
 
    Private Sub FDataGrid_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+      GetDialogSettings()
       LoadGrid()
    End Sub
 
@@ -119,7 +119,7 @@ Public Class DataGrid
    End Sub
 
 
-   Private Sub FDataGrid_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+   Private Sub FDataGrid_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated, MyBase.Shown
       ' Activated fires each time the form regains focus, so the grids are resized again every
       ' time. The first call is also the first time ResizeGrids does any work.
       _formLoading = False
@@ -302,6 +302,7 @@ Public Class DataGrid
       ' Items must be updated before Generate runs. Clearing m_isDirty keeps Close from prompting.
       SaveGrid()
       Workspace.ActiveActivity.Generate()
+      Workspace.MenuUpdate()
       Workspace.ActiveActivity.ActivityIsDirty = True
       m_isDirty = False
       Me.Close()
@@ -482,7 +483,7 @@ Public Class DataGrid
          MessageBox.Show(My.Resources.stringUnableToOpen & " " & strFilePath & "." & vbCrLf & My.Resources.stringItMayBeCorrupt, Workspace.ApplicationName, MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1, GetMessageBoxOptions)
          Exit Sub
       End If
-      If Not objTable.Columns(0).ColumnName = "Word" And Not objTable.Columns(1).ColumnName = "Level" And Not objTable.Columns(2).ColumnName = "Classification" And Not objTable.Columns(3).ColumnName = "Clue" Then
+      If Not objTable.Columns(0).ColumnName = "Word" Or Not objTable.Columns(1).ColumnName = "Level" Or Not objTable.Columns(2).ColumnName = "Classification" Or Not objTable.Columns(3).ColumnName = "Clue" Then
          MessageBox.Show(My.Resources.stringUnableToOpen & " " & strFilePath & "." & vbCrLf & My.Resources.stringItMayBeCorrupt, Workspace.ApplicationName, MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1, GetMessageBoxOptions)
          Exit Sub
       End If
