@@ -5,16 +5,11 @@ Imports System.Collections.Generic
 
 Namespace Xceed.Grid.Collections
 
-   ''' <summary>The grid's columns, in display order.</summary>
-   Public Class ColumnList
-      Private ReadOnly m_grid As GridControl
-      Private ReadOnly m_items As New List(Of Column)
+   ''' <summary>Read access by position to a list of the grid's parts.</summary>
+   Public MustInherit Class GridList(Of T)
+      Friend ReadOnly m_items As New List(Of T)
 
-      Friend Sub New(ByVal grid As GridControl)
-         m_grid = grid
-      End Sub
-
-      Default Public ReadOnly Property Item(ByVal index As Integer) As Column
+      Default Public ReadOnly Property Item(ByVal index As Integer) As T
          Get
             Return m_items(index)
          End Get
@@ -25,6 +20,22 @@ Namespace Xceed.Grid.Collections
             Return m_items.Count
          End Get
       End Property
+
+      Friend ReadOnly Property Items() As List(Of T)
+         Get
+            Return m_items
+         End Get
+      End Property
+   End Class
+
+   ''' <summary>The grid's columns, in display order.</summary>
+   Public Class ColumnList
+      Inherits GridList(Of Column)
+      Private ReadOnly m_grid As GridControl
+
+      Friend Sub New(ByVal grid As GridControl)
+         m_grid = grid
+      End Sub
 
       ''' <summary>Appends the column and gives the template row and every data row a cell for it.</summary>
       Public Sub Add(ByVal column As Column)
@@ -69,24 +80,12 @@ Namespace Xceed.Grid.Collections
 
    ''' <summary>The grid's data rows, in the order they were added.</summary>
    Public Class DataRowList
+      Inherits GridList(Of DataRow)
       Private ReadOnly m_grid As GridControl
-      Private ReadOnly m_items As New List(Of DataRow)
 
       Friend Sub New(ByVal grid As GridControl)
          m_grid = grid
       End Sub
-
-      Default Public ReadOnly Property Item(ByVal index As Integer) As DataRow
-         Get
-            Return m_items(index)
-         End Get
-      End Property
-
-      Public ReadOnly Property Count() As Integer
-         Get
-            Return m_items.Count
-         End Get
-      End Property
 
       ''' <summary>Appends a row made from the grid's DataRowTemplate and returns it.</summary>
       Public Function AddNew() As DataRow
@@ -96,33 +95,15 @@ Namespace Xceed.Grid.Collections
          m_grid.OnDataRowAdded(row)
          Return row
       End Function
-
-      Friend ReadOnly Property Items() As List(Of DataRow)
-         Get
-            Return m_items
-         End Get
-      End Property
    End Class
 
    ''' <summary>A snapshot of data rows in display order.</summary>
    Public Class ReadOnlyDataRowList
-      Private ReadOnly m_items As List(Of DataRow)
+      Inherits GridList(Of DataRow)
 
       Friend Sub New(ByVal rows As IEnumerable(Of DataRow))
-         m_items = New List(Of DataRow)(rows)
+         m_items.AddRange(rows)
       End Sub
-
-      Default Public ReadOnly Property Item(ByVal index As Integer) As DataRow
-         Get
-            Return m_items(index)
-         End Get
-      End Property
-
-      Public ReadOnly Property Count() As Integer
-         Get
-            Return m_items.Count
-         End Get
-      End Property
 
       ''' <summary>Position of the row, or -1 when it is not in the list.</summary>
       Public Function IndexOf(ByVal row As DataRow) As Integer
@@ -132,22 +113,10 @@ Namespace Xceed.Grid.Collections
 
    ''' <summary>The cells of one row: Item(i) belongs to the grid's Columns(i).</summary>
    Public Class CellList
-      Private ReadOnly m_items As New List(Of DataCell)
+      Inherits GridList(Of DataCell)
 
       Friend Sub New()
       End Sub
-
-      Default Public ReadOnly Property Item(ByVal index As Integer) As DataCell
-         Get
-            Return m_items(index)
-         End Get
-      End Property
-
-      Public ReadOnly Property Count() As Integer
-         Get
-            Return m_items.Count
-         End Get
-      End Property
 
       Friend Sub Add(ByVal cell As DataCell)
          m_items.Add(cell)
