@@ -116,6 +116,25 @@ Public Class FileTests
     End Sub
 
     <Fact>
+    Public Sub PageSetupCancelledAfterLandscapeChangesNothing()
+        Dim objWorkspace As Workspace = Ui.Workspace()
+        Dim objActivity As Activity = ActivityTreeTests.OpenFromTree("Traditional Bingo")
+        Dim landscape As Boolean = objActivity.Document.MyPrintDoc.DefaultPageSettings.Landscape
+        Dim width As Integer = objActivity.Document.PageWidth
+        Dim shown As Integer = Ui.DialogsShown.Count
+        Ui.Act(Sub(dialog)
+                   CType(dialog.Controls.Find("radio_landscape", True)(0), RadioButton).Checked = Not landscape
+                   CType(dialog.Controls.Find("button_cancel", True)(0), Button).PerformClick()
+               End Sub)
+        Ui.Answer(DialogResult.OK) ' a message about the paper, which must not come
+        Ui.Run(Sub() objWorkspace.PageSetupToolStripMenuItem.PerformClick())
+        Ui.ForgetAnswers()
+        Assert.Equal(shown + 1, Ui.DialogsShown.Count)
+        Assert.Equal(landscape, objActivity.Document.MyPrintDoc.DefaultPageSettings.Landscape)
+        Assert.Equal(width, objActivity.Document.PageWidth)
+    End Sub
+
+    <Fact>
     Public Sub TrialPrintsCarryTheBannerExceptRomanNumerals()
         Dim bingoPages As List(Of Bitmap) = PrintedPages("Traditional Bingo")
         Assert.True(GlobalVariables.MyGlobalVariables.PrintWithBanner)

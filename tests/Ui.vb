@@ -53,6 +53,11 @@ Friend Module Ui
         _answers.Enqueue(action)
     End Sub
 
+    ''' <summary>Drops the answers that no dialog took.</summary>
+    Public Sub ForgetAnswers()
+        _answers.Clear()
+    End Sub
+
     ''' <summary>Runs the action on the forms' thread and passes on what it throws.</summary>
     Public Sub Run(ByVal action As Action)
         SyncLock _answers

@@ -642,7 +642,7 @@ Public Class Document
     Public Sub PageSetup()
         'Code to handle printing on custom paper sizes
         Try
-            PrintAdjust.FixPrinterSettings(MyPrintDoc.PrinterSettings)
+            PrintAdjust.FixPrinterSettings(MyPrintDoc.PrinterSettings, MyPrintDoc.DefaultPageSettings)
         Catch ex As Exception
             'do nothing
         End Try
