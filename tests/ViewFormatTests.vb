@@ -106,4 +106,19 @@ Public Class ViewFormatTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub PaneWidthAndWindowSizeComeBackOnTheNextStart()
+        Dim objWorkspace As Workspace = Ui.Workspace()
+        Ui.Run(Sub()
+                   objWorkspace.PanelActivities.Width = 240
+                   objWorkspace.Size = New Size(900, 600)
+                   Ui.CallPrivate(objWorkspace, "SaveUserSettings")
+                   Using nextStart As New Workspace()
+                       nextStart.Show()
+                       Assert.Equal(240, nextStart.PanelActivities.Width)
+                       Assert.Equal(New Size(900, 600), nextStart.Size)
+                   End Using
+               End Sub)
+    End Sub
+
 End Class

@@ -20,11 +20,6 @@ Partial Friend Class Workspace
 
         'Add any initialization after the InitializeComponent() call
         GetFolderPaths()
-        GetUserSettings()
-
-
-        'Menu/Toolbar setup
-        SetupBars()
 
         'here is where they license control so that they dont need to set the 
         'LicenseKey property for each of their projects where they use it.

@@ -128,6 +128,13 @@ Partial Friend Class Workspace
 
     Private Sub Workspace_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
+        ' The saved sizes are applied here, after the form is scaled for its font, so that they
+        ' come back as they were left.
+        GetUserSettings()
+
+        'Menu/Toolbar setup
+        SetupBars()
+
         'Setup the workspace
         LoadRoutines()
 
