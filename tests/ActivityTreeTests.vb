@@ -50,4 +50,27 @@ Public Class ActivityTreeTests
         Next
     End Sub
 
+    <Fact>
+    Public Sub TabsThatDoNotFitInOneRowCanBeClicked()
+        Dim objWorkspace As Workspace = Ui.Workspace()
+        Ui.Run(Sub() objWorkspace.Width = 1250)
+        Dim last As Activity = Nothing
+        For Each folder As TreeNode In objWorkspace.TreeViewActivities.Nodes
+            For Each node As TreeNode In If(folder.Nodes.Count = 0, New TreeNode() {folder}, folder.Nodes.Cast(Of TreeNode)().ToArray())
+                last = OpenFromTree(node.Text)
+            Next
+        Next
+        Ui.Run(Sub()
+                   Dim strip As Crownwood.DotNetMagic.Controls.TabControl = objWorkspace.TabControl
+                   objWorkspace.TabControl.SelectedIndex = 0
+                   strip.Refresh()
+                   Dim bounds As List(Of Rectangle) = CType(strip.GetType().GetField("_tabBounds", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(strip), List(Of Rectangle))
+                   Assert.True(bounds.Last().Top > bounds.First().Top)
+                   Assert.All(bounds, Sub(r) Assert.True(r.Right <= strip.Width AndAlso r.Bottom <= strip.DisplayRectangle.Top))
+                   Ui.CallPrivate(strip, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, bounds.Last().X + 5, bounds.Last().Y + 5, 0))
+                   Assert.Same(last, objWorkspace.ActiveActivity)
+                   Assert.True(last.AcquireActivityLayoutSettings().Visible)
+               End Sub)
+    End Sub
+
 End Class

@@ -33,7 +33,10 @@ Namespace Crownwood.DotNetMagic.Controls
 
     Public Delegate Sub SelectionChangedHandler(ByVal sender As TabControl, ByVal oldPage As TabPage, ByVal newPage As TabPage)
 
-    ''' <summary>A row of tabs along the top, one page shown below it, and a close button at the right.</summary>
+    ''' <summary>
+    ''' A row of tabs along the top (more rows when Multiline is set and the tabs don't fit), one page
+    ''' shown below it, and a close button at the right.
+    ''' </summary>
     Public Class TabControl
         Inherits Control
 
@@ -41,6 +44,7 @@ Namespace Crownwood.DotNetMagic.Controls
         Private ReadOnly _pages As TabPageCollection
         Private _selected As TabPage
         Private ReadOnly _tabBounds As New List(Of Rectangle)
+        Private _stripHeight As Integer = StripHeight
 
         Public Event ClosePressed(ByVal sender As Object, ByVal e As EventArgs)
         Public Event SelectionChanged As SelectionChangedHandler
@@ -93,7 +97,7 @@ Namespace Crownwood.DotNetMagic.Controls
 
         Public Overrides ReadOnly Property DisplayRectangle() As Rectangle
             Get
-                Return New Rectangle(0, StripHeight, Width, Math.Max(0, Height - StripHeight))
+                Return New Rectangle(0, _stripHeight, Width, Math.Max(0, Height - _stripHeight))
             End Get
         End Property
 
@@ -123,17 +127,28 @@ Namespace Crownwood.DotNetMagic.Controls
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             MyBase.OnPaint(e)
             Dim g As Graphics = e.Graphics
-            g.FillRectangle(SystemBrushes.Control, 0, 0, Width, StripHeight)
             _tabBounds.Clear()
             Dim x As Integer = 2
+            Dim y As Integer = 2
             For Each page As TabPage In _pages
-                Dim tabFont As Font = If(page Is _selected AndAlso BoldSelectedPage, New Font(Font, FontStyle.Bold), Font)
-                Dim r As New Rectangle(x, 2, TextRenderer.MeasureText(page.Title, tabFont).Width + 12, StripHeight - 2)
-                _tabBounds.Add(r)
-                g.FillRectangle(If(page Is _selected, SystemBrushes.Window, SystemBrushes.ControlLight), r)
-                g.DrawRectangle(SystemPens.ControlDark, r)
-                TextRenderer.DrawText(g, page.Title, tabFont, r, ForeColor, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
-                x = r.Right + 1
+                Dim w As Integer = TextRenderer.MeasureText(page.Title, TabFont(page)).Width + 12
+                If Multiline AndAlso x > 2 AndAlso x + w > Width - StripHeight Then
+                    x = 2
+                    y += StripHeight
+                End If
+                _tabBounds.Add(New Rectangle(x, y, w, StripHeight - 2))
+                x += w + 1
+            Next
+            If y + StripHeight - 2 <> _stripHeight Then
+                _stripHeight = y + StripHeight - 2
+                PerformLayout()
+            End If
+            g.FillRectangle(SystemBrushes.Control, 0, 0, Width, _stripHeight)
+            For i As Integer = 0 To _tabBounds.Count - 1
+                Dim page As TabPage = _pages(i)
+                g.FillRectangle(If(page Is _selected, SystemBrushes.Window, SystemBrushes.ControlLight), _tabBounds(i))
+                g.DrawRectangle(SystemPens.ControlDark, _tabBounds(i))
+                TextRenderer.DrawText(g, page.Title, TabFont(page), _tabBounds(i), ForeColor, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
             Next
             If ShowClose Then
                 Dim c As Rectangle = CloseBounds
@@ -141,6 +156,10 @@ Namespace Crownwood.DotNetMagic.Controls
                 g.DrawLine(SystemPens.ControlText, c.Left, c.Bottom, c.Right, c.Top)
             End If
         End Sub
+
+        Private Function TabFont(ByVal page As TabPage) As Font
+            Return If(page Is _selected AndAlso BoldSelectedPage, New Font(Font, FontStyle.Bold), Font)
+        End Function
 
         Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
             MyBase.OnMouseDown(e)
