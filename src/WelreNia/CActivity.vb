@@ -628,6 +628,9 @@ Public Class CActivity
 
             ' GetImage may replace picPage.Image, so the Graphics is created afterwards; one taken
             ' earlier would draw on the old image.
+            If MyGraphics IsNot Nothing Then
+                MyGraphics.Dispose()
+            End If
             Controls.GetImage()
             MyGraphics = Graphics.FromImage(Controls.picPage.Image)
 
