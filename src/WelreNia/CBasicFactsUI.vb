@@ -341,7 +341,7 @@ Public Class CBasicFactsUI
                 .AutoSize = True
                 .Text = "Subtrahend:"
                 .Left = intFirstControlLeft
-                .Top = CInt(intFirst1stTop - (.Height / 2))
+                .Top = CInt(intSecond2ndTop - (.Height / 2))
             End With
 
             tbPage2.Controls.Add(txtSub1Low)
@@ -374,7 +374,7 @@ Public Class CBasicFactsUI
                 .AutoSize = True
                 .Text = "Minuend:"
                 .Left = intFirstControlLeft
-                .Top = CInt(intSecond2ndTop - (.Height / 2))
+                .Top = CInt(intFirst1stTop - (.Height / 2))
             End With
 
             tbPage2.Controls.Add(txtSub2Low)
