@@ -92,10 +92,11 @@ Public Class CCustomUI
 
 
     Private Sub btnEditData_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEditData.Click
-        Dim fEditData As New FDataGrid
+        Using fEditData As New FDataGrid
 
-        ' Modal: a new grid form is built per click and blocks until closed.
-        fEditData.ShowDialog()
+            ' Modal: a new grid form is built per click and blocks until closed.
+            fEditData.ShowDialog()
+        End Using
     End Sub
 End Class
 End Namespace
