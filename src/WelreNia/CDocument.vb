@@ -1048,10 +1048,12 @@ Namespace WelreNia
                     ' Makes upper margin inside printable area of page
                     PrintDoc.OriginAtMargins = True
                     ' Begin print
-                    PrintDoc.Print()
-
-                    ' Remove the handler for the PrintPage event
-                    RemoveHandler PrintDoc.PrintPage, AddressOf PrintPages
+                    Try
+                        PrintDoc.Print()
+                    Finally
+                        ' Remove the handler for the PrintPage event
+                        RemoveHandler PrintDoc.PrintPage, AddressOf PrintPages
+                    End Try
                 End If
                 ' Fix FPU exception bug (not sure if needed)
                 FixFPU()
@@ -1074,25 +1076,25 @@ Namespace WelreNia
             Dim h As Integer
             Dim x2 As Integer
             Dim y2 As Integer
-            Dim objBrush As SolidBrush
+            Dim objBrush As SolidBrush = Nothing
             Dim objCell As CCell
             Dim objFont As Font = Nothing
-            Dim objPen As Pen
+            Dim objPen As Pen = Nothing
             Dim objRect As RectangleF
-            Dim objStringFormat As StringFormat
+            Dim objStringFormat As StringFormat = Nothing
             Dim objTable As CTable
             Dim PageLeftMargin As Integer = 0
             Dim PageTopMargin As Integer = 0
             Dim sngFontSize As Single
 
-            Dim objHeaderTextStringFormat As StringFormat
+            Dim objHeaderTextStringFormat As StringFormat = Nothing
 
             Dim strText As String
-            Dim objFont2 As Font
+            Dim objFont2 As Font = Nothing
             Dim csngFontSize As Single
-            Dim objorderbyfont As Font
+            Dim objorderbyfont As Font = Nothing
             Dim csngFontSize2 As Single
-            Dim objBrush3 As SolidBrush
+            Dim objBrush3 As SolidBrush = Nothing
             Dim objCurrentPage As CDocumentPage
 
             Try
@@ -1134,7 +1136,9 @@ Namespace WelreNia
                     End Try
 
                     Try
+                        Dim objFirstFont As Font = objFont
                         objFont = New Font(CardPageFont.Name, CardPageFont.Size, CardPageFont.Style)
+                        If objFirstFont IsNot Nothing Then objFirstFont.Dispose()
                     Catch ex3 As Exception
                         Dim strErr As String = "LoadFont1"
                         HandleException(_strModuleName, ex3)
@@ -1153,7 +1157,9 @@ Namespace WelreNia
                     End Try
 
                     Try
+                        Dim objFirstFont As Font = objFont
                         objFont = New Font(CallPageFont.Name, CallPageFont.Size, CallPageFont.Style)
+                        If objFirstFont IsNot Nothing Then objFirstFont.Dispose()
                     Catch ex3 As Exception
                         Dim strErr As String = "LoadFont2"
                         HandleException(_strModuleName, ex3)
@@ -1209,6 +1215,10 @@ Namespace WelreNia
                             objRect = New RectangleF(x, y, w, h)
                             e.Graphics.DrawString(strText, objorderbyfont, objBrush3, objRect, objStringFormat)
                         End If
+                        If objBrush3 IsNot Nothing Then objBrush3.Dispose()
+                        objBrush3 = Nothing
+                        If objorderbyfont IsNot Nothing Then objorderbyfont.Dispose()
+                        objorderbyfont = Nothing
 
                         ' Horizontal Lines
                         For i = 1 To .Rows.Count - 1
@@ -1265,6 +1275,7 @@ Namespace WelreNia
                             ' Size the font to the number box
                             csngFontSize = CSng(w * 0.6)
 
+                            If objFont2 IsNot Nothing Then objFont2.Dispose()
                             objFont2 = New Font(CardPageFont.Name, csngFontSize, CardPageFont.Style)
                             e.Graphics.DrawString(strText, objFont2, objBrush, objRect, objHeaderTextStringFormat)
                         End If
@@ -1313,6 +1324,15 @@ Namespace WelreNia
                 End If
             Catch ex As Exception
                 HandleException(_strModuleName, ex)
+            Finally
+                If objFont IsNot Nothing Then objFont.Dispose()
+                If objFont2 IsNot Nothing Then objFont2.Dispose()
+                If objorderbyfont IsNot Nothing Then objorderbyfont.Dispose()
+                If objBrush3 IsNot Nothing Then objBrush3.Dispose()
+                If objPen IsNot Nothing Then objPen.Dispose()
+                If objBrush IsNot Nothing Then objBrush.Dispose()
+                If objStringFormat IsNot Nothing Then objStringFormat.Dispose()
+                If objHeaderTextStringFormat IsNot Nothing Then objHeaderTextStringFormat.Dispose()
             End Try
         End Sub
 
