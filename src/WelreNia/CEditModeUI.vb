@@ -101,10 +101,11 @@ Public Class CEditModeUI
 
 
     Private Sub btnEditData_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEditData.Click
-        Dim fEditData As New FDataGrid
+        Using fEditData As New FDataGrid
 
-        ' Opens a fresh grid form modally on each click.
-        fEditData.ShowDialog()
+            ' Opens a fresh grid form modally on each click.
+            fEditData.ShowDialog()
+        End Using
     End Sub
 End Class
 End Namespace
