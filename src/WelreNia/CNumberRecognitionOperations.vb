@@ -78,9 +78,9 @@ Public Class CNumberRecognitionOperations
                     strNum = strNum.Substring(1)
                     lngLen = strNum.Length
                     ' Round hundreds end with the conjunction, e.g. 100 gives "one hundred and";
-                    ' the last three characters are cut.
+                    ' the last four characters are cut.
                     If strNum.EndsWith(" and", StringComparison.Ordinal) Then
-                        Operations(lngCtr).Question = strNum.Substring(0, lngLen - 3)
+                        Operations(lngCtr).Question = strNum.Substring(0, lngLen - 4)
                     Else
                         Operations(lngCtr).Question = strNum
                     End If
