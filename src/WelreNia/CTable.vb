@@ -49,14 +49,14 @@ Public Class CTable
             Width = intWidth
 
             ' Calculate Row size
-            intRowHeight = (Height / intRows)
+            intRowHeight = (Height \ intRows)
 
             ' Calculate Column Size
-            intColWidth = (Width / intCols)
+            intColWidth = (Width \ intCols)
 
             ' Build Rows
             For intX = 0 To intRows - 1
-                ' Sizes are floating results rounded into Integers. For example, a 6-row table 301
+                ' Sizes are whole-number quotients with the remainder dropped. For example, a 6-row table 301
                 ' high gets rows of 50, so the last row ends one unit short of the table bottom.
                 intRowTop = Top + intRowHeight * intX
                 objRow = New CRow(intX, intRowHeight, intRowTop)
