@@ -263,14 +263,14 @@ Public Class FDataGrid
     Private Sub Import()
         Dim strFilePath As String
         Try
-            Dim objDialog As New System.Windows.Forms.OpenFileDialog
+            Using objDialog As New System.Windows.Forms.OpenFileDialog
             objDialog.Filter = "Word Lists (.vwl, .txt)|*.txt; *.vwl"
             If objDialog.ShowDialog() = DialogResult.OK Then
                 strFilePath = objDialog.FileName
                 If Not strFilePath Is Nothing Then
-                    ' The extension is the last three characters, compared case-sensitively, so a
-                    ' name ending in "TXT" matches neither case. The form is still marked dirty.
-                    Select Case strFilePath.Substring(strFilePath.Length - 3)
+                    ' The extension is the last three characters, compared without regard to
+                    ' case. The form is then marked dirty.
+                    Select Case strFilePath.Substring(strFilePath.Length - 3).ToLowerInvariant()
                         Case Is = "txt"
                             ImportText(strFilePath)
                         Case Is = "vwl"
@@ -280,8 +280,8 @@ Public Class FDataGrid
             Else
                 Exit Sub
             End If
-            objDialog.Dispose()
             m_blnIsDirty = True
+            End Using
         Catch objException As Exception
             ' Handle and log errors.
             MExceptionHandler.HandleException(Me.Name, objException)
@@ -346,9 +346,9 @@ Public Class FDataGrid
                         strFile = strArray(i)
                         u = strFile.IndexOf(delimiter, n)
                         If u = -1 Then u = strFile.Length
-                        ' When two delimiters are adjacent (u = n), strArray3 is not reset, so an
-                        ' empty field repeats the previous field's text.
-                        If u <> n Then strArray3 = strFile.Substring(n, u - n)
+                        ' When two delimiters are adjacent (u = n), strArray3 is reset, so an
+                        ' empty field stays empty.
+                        If u <> n Then strArray3 = strFile.Substring(n, u - n) Else strArray3 = ""
                         If m = 0 Then strQuestionArray(i) = strArray3
                         If m = 3 Then strAnswerArray(i) = strArray3
                         n = u + 1
@@ -373,7 +373,7 @@ Public Class FDataGrid
                         strFile = strArray(i)
                         u = strFile.IndexOf(delimiter, k)
                         If u = -1 Then u = strFile.Length
-                        If u <> k Then strArray3 = strFile.Substring(k, u - k)
+                        If u <> k Then strArray3 = strFile.Substring(k, u - k) Else strArray3 = ""
                         If t = 0 Then strQuestionArray(i) = strArray3
                         If t = 1 Then strAnswerArray(i) = strArray3
                         k = u + 1
