@@ -63,11 +63,15 @@ Public Class FExceptions
                 ' overwriting by default.
                 objWriter = System.IO.File.CreateText(objSaveFileDialog.FileName)
                 If Not objWriter Is Nothing Then
-                    objWriter.Write(Me.txtException.Text)
-                    objWriter.Close()
+                    Try
+                        objWriter.Write(Me.txtException.Text)
+                    Finally
+                        objWriter.Close()
+                    End Try
                 End If
             End If
-        Catch
+        Catch ex As Exception
+            MExceptionHandler.HandleException(Me.Name, ex)
         End Try
 
     End Sub
