@@ -272,9 +272,10 @@ Partial Class FWorkspace
                     Me.ActiveActivity = activity
             End Select
 
-            Me.AllowTabProcessing = True
         Catch ex As Exception
             MExceptionHandler.HandleException(Me.Name, ex)
+        Finally
+            Me.AllowTabProcessing = True
         End Try
     End Sub
 
@@ -410,7 +411,11 @@ Partial Class FWorkspace
                         ' name. The activity that was saved stays open under its own title.
                         Me.LoadingSavedActivity = True
                         Me.LoadingActivity = True
+                        Dim previousActivity As CActivity = Me.ActiveActivity
                         LoadActivity("Edit", strActivityName, strFilePath)
+                        If Me.ActiveActivity Is previousActivity Then
+                            Exit Sub
+                        End If
                         ' Toolbar events are blocked only while the file's values are applied.
                         ' Generate runs after the flag is cleared.
                         BlockToolbarEvents = True
@@ -428,6 +433,10 @@ Partial Class FWorkspace
             End If
         Catch ex As Exception
             MExceptionHandler.HandleException(Me.Name, ex)
+        Finally
+            BlockToolbarEvents = False
+            Me.LoadingSavedActivity = False
+            Me.LoadingActivity = False
         End Try
     End Sub
 
@@ -454,7 +463,11 @@ Partial Class FWorkspace
                     ' cleared before the page preview is shown.
                     Me.LoadingSavedActivity = True
                     Me.LoadingActivity = True
+                    Dim previousActivity As CActivity = Me.ActiveActivity
                     LoadActivity("Edit", strActivityName, strFilePath)
+                    If Me.ActiveActivity Is previousActivity Then
+                        Exit Sub
+                    End If
                     BlockToolbarEvents = True
                     Me.ActiveActivity.ApplyActivityData(strFilePath)
                     BlockToolbarEvents = False
@@ -469,6 +482,10 @@ Partial Class FWorkspace
             End If
         Catch ex As Exception
             MExceptionHandler.HandleException(Me.Name, ex)
+        Finally
+            BlockToolbarEvents = False
+            Me.LoadingSavedActivity = False
+            Me.LoadingActivity = False
         End Try
     End Sub
 
