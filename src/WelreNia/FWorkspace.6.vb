@@ -46,6 +46,9 @@ Friend Partial Class FWorkspace
             ActiveActivity.Controls.picPage.Refresh()
 
         Catch ex As Exception
+            BlockToolbarEvents = False
+            LoadingSavedActivity = False
+            LoadingActivity = False
             MExceptionHandler.HandleException(MyBase.Name, ex)
         End Try
     End Sub
@@ -110,11 +113,15 @@ Friend Partial Class FWorkspace
             ' in from the left edge.
             e.Graphics.RotateTransform(90)
 
+            If pnlTitleFont IsNot Nothing Then pnlTitleFont.Dispose()
             pnlTitleFont = New Font(pnlHideRightTitle.Font, FontStyle.Regular)
-            pnlTitleBrush = New Pen(pnlHideRightTitle.ForeColor).Brush
+            pnlTitleBrush = New SolidBrush(pnlHideRightTitle.ForeColor)
             e.Graphics.DrawString("Activities", pnlTitleFont, pnlTitleBrush, 18, -18)
         Catch ex As Exception
             MExceptionHandler.HandleException(MyBase.Name, ex)
+        Finally
+            If pnlTitleFont IsNot Nothing Then pnlTitleFont.Dispose()
+            If pnlTitleBrush IsNot Nothing Then pnlTitleBrush.Dispose()
         End Try
     End Sub
 
