@@ -117,10 +117,11 @@ Partial Friend Class FWorkspace : Inherits System.Windows.Forms.Form
             ActiveActivity.Generate()
             MenuUpdate()
             ActiveActivity.Controls.txtNumberOfPages.Focus()
-            LoadingActivity = False
-            System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
         Catch ex As Exception
             MExceptionHandler.HandleException(Me.Name, ex)
+        Finally
+            LoadingActivity = False
+            System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
         End Try
     End Sub
 
