@@ -51,7 +51,7 @@ Partial Friend Class FWorkspace
             ObjDialog.AnyColor = True
             ObjDialog.SolidColorOnly = False
             ObjDialog.ShowHelp = True
-            ObjDialog.ShowDialog()
+            If ObjDialog.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             ' The chosen colour goes to whichever page type is currently shown; the other type
             ' keeps its colour.
             If ActiveActivity.Document.Pages(ActiveActivity.Document.CurrentPage).PageType = "cardpage" Then
@@ -75,7 +75,7 @@ Partial Friend Class FWorkspace
             ObjDialog.AnyColor = True
             ObjDialog.SolidColorOnly = False
             ObjDialog.ShowHelp = True
-            ObjDialog.ShowDialog()
+            If ObjDialog.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
 
             With ActiveActivity.Document
                 ' Line colour is kept separately for card pages and call pages.
@@ -134,6 +134,7 @@ Partial Friend Class FWorkspace
             Dim myCalendar As New FCalendar
 
             myCalendar.ShowDialog()
+            myCalendar.Dispose()
 
         Catch eException As System.Exception
             MExceptionHandler.HandleException(Name, eException)
@@ -147,6 +148,7 @@ Partial Friend Class FWorkspace
             Dim myOptions As New FOptions
 
             myOptions.ShowDialog()
+            myOptions.Dispose()
 
         Catch eException As System.Exception
             MExceptionHandler.HandleException(Name, eException)
@@ -185,6 +187,7 @@ Partial Friend Class FWorkspace
             Dim myAbout As New FAbout
 
             myAbout.ShowDialog()
+            myAbout.Dispose()
 
         Catch eException As System.Exception
             MExceptionHandler.HandleException(Name, eException)
