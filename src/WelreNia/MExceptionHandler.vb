@@ -103,6 +103,7 @@ Module MExceptionHandler
             ' Modal. Each call creates a new dialog, and the report text is read only from this
             ' form.
             objExceptionForm.ShowDialog()
+            objExceptionForm.Dispose()
 
         Finally
 
