@@ -63,6 +63,7 @@ Module MGraphics
             End If
 
             'set the font
+            If objFont IsNot Nothing Then objFont.Dispose()
             objFont = New Font(objPage.Font.Name, sngFontSize, _
                 objPage.Font.Style)
 
@@ -145,6 +146,7 @@ Module MGraphics
 
                 'draw the vertical gridlines
                 For intRow = 1 To objTable.Cols.Count - 1
+                    If objTable.Rows.Count < 2 Then Exit For
                     intX = CInt(objTable.Cols(intRow).Left * sngScale)
                     Dim intX2 As Integer = CInt(objTable.Cols(intRow).Left * sngScale)
 
@@ -191,6 +193,7 @@ Module MGraphics
                     End If
 
                     'set the font
+                    If objSubFont IsNot Nothing Then objSubFont.Dispose()
                     objSubFont = New Font(objPage.Font.Name, sngFontSize, _
                         objPage.Font.Style)
 
@@ -233,6 +236,13 @@ Module MGraphics
             Call HandleException(_strModuleName, objException)
 
         Finally
+            If objFont IsNot Nothing Then objFont.Dispose()
+            If objHeaderFont IsNot Nothing Then objHeaderFont.Dispose()
+            If objSubFont IsNot Nothing Then objSubFont.Dispose()
+            If objPen IsNot Nothing Then objPen.Dispose()
+            If objFontColor IsNot Nothing Then objFontColor.Dispose()
+            If objFormat IsNot Nothing Then objFormat.Dispose()
+            If objSubFormat IsNot Nothing Then objSubFormat.Dispose()
 
         End Try
 
@@ -288,6 +298,7 @@ Module MGraphics
             End If
 
             'set the font
+            If objFont IsNot Nothing Then objFont.Dispose()
             objFont = New Font(objPage.Font.Name, sngFontSize, _
                 objPage.Font.Style)
 
@@ -366,10 +377,11 @@ Module MGraphics
                     objGraphics.DrawLine(objPen, intX, intY, intX2, intY2)
                 Next intRow
 
-                objGraphics.DrawLine(objPen, intX, intY, intX2, intY2)
+                If .Rows.Count > 1 Then objGraphics.DrawLine(objPen, intX, intY, intX2, intY2)
 
                 'draw the vertical gridlines
                 For intRow = 1 To .Cols.Count - 1
+                    If .Rows.Count < 2 Then Exit For
                     intX = CInt(.Cols(intRow).Left * sngScale)
                     intX2 = CInt(.Cols(intRow).Left * sngScale)
 
@@ -411,6 +423,12 @@ Module MGraphics
             Call HandleException(_strModuleName, objException)
 
         Finally
+            If objFont IsNot Nothing Then objFont.Dispose()
+            If objHeaderFont IsNot Nothing Then objHeaderFont.Dispose()
+            If objPen IsNot Nothing Then objPen.Dispose()
+            If objFontColor IsNot Nothing Then objFontColor.Dispose()
+            If objFormat IsNot Nothing Then objFormat.Dispose()
+            If objSubFormat IsNot Nothing Then objSubFormat.Dispose()
 
         End Try
 
