@@ -55,7 +55,8 @@ Module MUtilities
             ' The calling thread spins here without processing window messages, so forms do not
             ' repaint or respond until the time has passed. PauseForEvents keeps messages flowing.
             While blnTimeElapsed <> True
-                ' Do nothing until event termination.
+                ' Do nothing until event termination; the barrier makes each pass re-read the flag.
+                System.Threading.Thread.MemoryBarrier()
             End While
 
         Catch ex As Exception
