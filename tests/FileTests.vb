@@ -23,15 +23,22 @@ Public Class FileTests
         Dim objWorkspace As Workspace = Ui.Workspace()
         Dim saved As Activity = ActivityTreeTests.OpenFromTree("Number Recognition")
         Dim filePath As String = TempFile(".bng")
+        Dim dirtyAfterFailedSave As Boolean
         Ui.Run(Sub()
                    With saved.AcquireActivityLayoutSettings()
                        .TextBoxHeader.Text = "Room 12"
                        .ComboBoxCardLayout.SelectedIndex = .ComboBoxCardLayout.Items.Count - 1
                    End With
+                   ' A save into a folder that does not exist fails with a message and keeps the
+                   ' changes marked unsaved.
+                   Ui.Answer(DialogResult.OK)
+                   saved.SaveActivityData(Path.Combine(TempFile(""), "missing.bng"))
+                   dirtyAfterFailedSave = saved.ActivityIsDirty
                    saved.SaveActivityData(filePath)
                    objWorkspace.OpenWithFile(filePath)
                End Sub)
 
+        Assert.True(dirtyAfterFailedSave)
         Dim opened As Activity = objWorkspace.ActiveActivity
         Assert.IsType(Of EditModeActivity)(opened)
         Assert.Equal(Path.GetFileName(filePath), opened.ActivityTitle)

@@ -452,7 +452,10 @@ Public MustInherit Class Activity
 
         End If
 
+        If MyGraphics IsNot Nothing Then MyGraphics.Dispose()
+        Dim oldImage As Image = pageBox.Image
         pageBox.Image = New Bitmap(pageBox.Width, pageBox.Height, System.Drawing.Imaging.PixelFormat.Format24bppRgb)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         MyGraphics = Graphics.FromImage(pageBox.Image)
 
     End Sub
@@ -481,6 +484,8 @@ Public MustInherit Class Activity
             writer = New StreamWriter(filePath)
             Dim Serial As XmlSerializer = New XmlSerializer(bingoWriter.GetType())
             Serial.Serialize(writer, bingoWriter)
+            writer.Close()
+            ActivityIsDirty = False
 
         Catch exception As Exception
             MessageBox.Show(exception.Message, Workspace.ApplicationName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation, _
@@ -489,8 +494,6 @@ Public MustInherit Class Activity
             ' Closing in Finally releases the file even when serialization throws.
             If writer IsNot Nothing Then writer.Close()
         End Try
-
-        ActivityIsDirty = False
 
     End Sub
 
