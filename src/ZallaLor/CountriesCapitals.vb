@@ -247,7 +247,7 @@ Module CountriesCapitals
         Ctr += 1
 
         Question(Ctr) = "Sao Tome and Principe"
-        Answer(Ctr) = "Castries"
+        Answer(Ctr) = "Sao Tome"
         Ctr += 1
 
         Question(Ctr) = "Saudi Arabia"
