@@ -756,9 +756,11 @@ Public Class Document
             ' one margin.
             MyPrintDoc.OriginAtMargins = True
 
-            MyPrintDoc.Print()
-
-            RemoveHandler MyPrintDoc.PrintPage, AddressOf PrintPages
+            Try
+                MyPrintDoc.Print()
+            Finally
+                RemoveHandler MyPrintDoc.PrintPage, AddressOf PrintPages
+            End Try
         End If ' IF PRINTDIALOG
 
         objPrintdialog.Dispose()
@@ -811,7 +813,9 @@ Public Class Document
                     'do nothing
                 End Try
                 Try
+                    Dim objFirstFont As Font = objCellFont
                     objCellFont = New Font(Me.CardPageFont.Name, Me.CardPageFont.Size, Me.CardPageFont.Style)
+                    If objFirstFont IsNot Nothing Then objFirstFont.Dispose()
                 Catch Second_Try_Ex As Exception
                     ExceptionHandler.HandleException(Second_Try_Ex)
                 End Try
@@ -907,6 +911,7 @@ Public Class Document
                         Dim objTableFont As New Font(Me.CardPageFont.Name, CSng(sizeTable), Me.CardPageFont.Style)
 
                         e.Graphics.DrawString(objText, objTableFont, pencil, re, objHdrStringFormat)
+                        objTableFont.Dispose()
                     End If
 
                     For Each objCell In objTable.Cells
@@ -922,6 +927,10 @@ Public Class Document
 
                     Next
                 Next
+                If objCellFont IsNot Nothing Then objCellFont.Dispose()
+                objFont1.Dispose()
+                pencil.Dispose()
+                pen.Dispose()
             Else
 
                 Try
@@ -930,7 +939,9 @@ Public Class Document
                     'do nothing
                 End Try
                 Try
+                    Dim objFirstFont As Font = objCellFont
                     objCellFont = New Font(Me.CallPageFont.Name, Me.CallPageFont.Size, Me.CallPageFont.Style)
+                    If objFirstFont IsNot Nothing Then objFirstFont.Dispose()
                 Catch Second_Try_Ex As Exception
                     ExceptionHandler.HandleException(Second_Try_Ex)
                 End Try
@@ -1011,8 +1022,14 @@ Public Class Document
 
                     Next
                 End With
+                If objCellFont IsNot Nothing Then objCellFont.Dispose()
+                objFont1.Dispose()
+                pencil.Dispose()
+                pen.Dispose()
             End If
         End With
+        objStringFormat.Dispose()
+        objHdrStringFormat.Dispose()
 
         'More pages?
         _intPageNumber += 1
