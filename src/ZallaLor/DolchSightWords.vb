@@ -312,7 +312,7 @@ Module DolchSightWords
         question(index) = "is"
         answer(index) = question(index)
         index += 1
-        question(index) = "has"
+        question(index) = "have"
         answer(index) = question(index)
         index += 1
         question(index) = "him"
