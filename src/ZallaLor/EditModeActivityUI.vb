@@ -14,8 +14,9 @@ Public Class EditModeActivityUI
     ''' Opens the content grid modally and blocks until it closes.
     ''' </summary>
     Private Sub ButtonEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonEdit.Click
-        Dim dg As New DataGrid
-        dg.ShowDialog()
+        Using dg As New DataGrid
+            dg.ShowDialog()
+        End Using
     End Sub
 End Class
 End Namespace
