@@ -89,6 +89,7 @@ Module ExceptionHandler
         dlg.txtException.Text = dlg.txtException.Text + strException
         ' Modal, so it returns only after the user closes the dialog.
         dlg.ShowDialog()
+        dlg.Dispose()
     End Sub 'HandleException
 
 End Module
