@@ -15,9 +15,9 @@ Public Class Exceptions
         Me.Close()
     End Sub
     Private Sub btnCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCopy.Click
-        ' Without the copy flag, the text does not stay on the clipboard after the application
+        ' With the copy flag, the text stays on the clipboard after the application
         ' exits.
-        Clipboard.SetDataObject(txtException.Text)
+        Clipboard.SetDataObject(txtException.Text, True)
     End Sub
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         Dim dlgSaveFile As SaveFileDialog = New SaveFileDialog
@@ -33,8 +33,11 @@ Public Class Exceptions
             ' Creates the file, or overwrites an existing one, as UTF-8.
             Dim sw As StreamWriter = File.CreateText(dlgSaveFile.FileName)
             If Not sw Is Nothing Then
-                sw.Write(txtException.Text)
-                sw.Close()
+                Try
+                    sw.Write(txtException.Text)
+                Finally
+                    sw.Close()
+                End Try
             End If
         End If
     End Sub
