@@ -80,13 +80,21 @@ Public Class FOptions
             End Try
             Try
                 Dim xmlFile As System.IO.FileInfo
+                Dim blnFailed As Boolean = False
                 For Each xmlFile In files
                     ' Every other .xml file in the data folder counts as activity settings; the
                     ' application and formatting files are kept.
                     If xmlFile.Extension = ".xml" And Not xmlFile.Name = "appsettings.xml" And Not xmlFile.Name = "globalformatting.xml" Then
-                        xmlFile.Delete()
+                        Try
+                            xmlFile.Delete()
+                        Catch
+                            blnFailed = True
+                        End Try
                     End If
                 Next
+                If blnFailed Then
+                    MessageBox.Show(Me, "Some activity settings files could not be deleted.")
+                End If
             Catch
             Finally
 
