@@ -29,6 +29,7 @@ Module MyGraphics
         If fontSize < 3 Then
             fontSize = 3
         End If
+        If Not f Is Nothing Then f.Dispose()
         f = New System.Drawing.Font(page.Font.Name, fontSize, page.Font.Style)
 
         Dim lineWidth As Single = page.LineWidth * scale
@@ -108,6 +109,7 @@ Module MyGraphics
                 End If
                 Dim f2 As New System.Drawing.Font(page.Font.Name, fontSize, page.Font.Style)
                 graphics.DrawString(headerText, f2, br, r, sf)
+                f2.Dispose()
             End If
 
 
@@ -125,6 +127,12 @@ Module MyGraphics
             Next
         Next
 
+        f.Dispose()
+        f1.Dispose()
+        p.Dispose()
+        br.Dispose()
+        sf.Dispose()
+        cf.Dispose()
     End Sub
 
     Sub DrawCallPage(ByVal graphics As Graphics, ByVal page As DocumentPage)
@@ -147,6 +155,7 @@ Module MyGraphics
         If fontSize < 3 Then
             fontSize = 3
         End If
+        If Not f Is Nothing Then f.Dispose()
         f = New System.Drawing.Font(page.Font.Name, fontSize, page.Font.Style)
 
         Dim lineWidth As Single = page.LineWidth * scale
@@ -215,6 +224,12 @@ Module MyGraphics
                 graphics.DrawString(headerText, f, br, r, sf)
             Next
         End With
+        f.Dispose()
+        f1.Dispose()
+        p.Dispose()
+        br.Dispose()
+        sf.Dispose()
+        cf.Dispose()
     End Sub
 
 End Module
