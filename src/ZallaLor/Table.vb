@@ -96,12 +96,11 @@ Public Class Table
         Dim intPreviousColNumber, intNewColLeft, intNewColWidth, intNewCellLeft, intNewCellTop As Integer
         Dim intNewRowTop, intNewRowHeight, intNewCellIndex As Integer
 
-        ' "/" divides as Double and the Integer assignment rounds, so the rows can overrun the
-        ' table. Example: height 100 over 6 rows gives 17 each, ending 2 units past the bottom.
-        ' Zero rows or columns give an infinite or NaN result, and converting that to Integer
-        ' throws OverflowException.
-        intNewRowHeight = Me.Height / numberOfRows
-        intNewColWidth = Me.Width / numberOfColumns
+        ' "\" divides as Integer and drops the remainder, so the rows stay inside the
+        ' table. Example: height 100 over 6 rows gives 16 each, ending 4 units short of the bottom.
+        ' Zero rows or columns throw DivideByZeroException.
+        intNewRowHeight = Me.Height \ numberOfRows
+        intNewColWidth = Me.Width \ numberOfColumns
 
         For intNewRowNumber = 0 To numberOfRows - 1
             intNewRowTop = top + (intNewRowHeight * intNewRowNumber)
