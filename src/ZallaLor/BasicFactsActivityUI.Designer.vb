@@ -320,7 +320,7 @@ Partial Class BasicFactsActivityUI
         'Label6
         '
         Me.Label6.AutoSize = True
-        Me.Label6.Location = New System.Drawing.Point(3, 68)
+        Me.Label6.Location = New System.Drawing.Point(3, 42)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(51, 13)
         Me.Label6.TabIndex = 6
@@ -329,7 +329,7 @@ Partial Class BasicFactsActivityUI
         'Label5
         '
         Me.Label5.AutoSize = True
-        Me.Label5.Location = New System.Drawing.Point(3, 42)
+        Me.Label5.Location = New System.Drawing.Point(3, 68)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(65, 13)
         Me.Label5.TabIndex = 3
