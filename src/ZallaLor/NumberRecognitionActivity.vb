@@ -191,9 +191,9 @@ Public Class NumberRecognitionActivity
                 Words = Words.Substring(1)
                 chopTheEnd = Words.Length
                 ' Exact hundreds end in the conjunction, e.g. 300 gives "three hundred and", so
-                ' the trailing "and" is cut off here.
+                ' the trailing " and" is cut off here.
                 If Words.EndsWith(" and", StringComparison.Ordinal) Then
-                    Operations(TempInt).Question = Words.Substring(0, chopTheEnd - 3)
+                    Operations(TempInt).Question = Words.Substring(0, chopTheEnd - 4)
                 Else
                     Operations(TempInt).Question = Words
                 End If
