@@ -317,16 +317,15 @@ Public Class DataGrid
 #Region " Import "
 
    Private Sub Import()
-      Dim objImportDialog As New OpenFileDialog
+      Using objImportDialog As New OpenFileDialog
 
       objImportDialog.Filter = "Word Lists (.vwl, .txt)|*.txt; *.vwl"
 
       If objImportDialog.ShowDialog() = DialogResult.OK Then
          Dim strFileName As String = objImportDialog.FileName
          If strFileName IsNot Nothing Then
-            ' The extension match is case-sensitive. A name ending in ".TXT" matches neither case,
-            ' but the grid is still marked dirty.
-            Select Case strFileName.Substring(strFileName.Length - 3)
+            ' The extension match ignores case, so a name ending in ".TXT" is imported as text.
+            Select Case strFileName.Substring(strFileName.Length - 3).ToLowerInvariant()
 
                Case Is = "txt"
                   ImportText(strFileName)
@@ -335,9 +334,9 @@ Public Class DataGrid
                   ImportWordList(strFileName)
             End Select
          End If
-         objImportDialog.Dispose()
          m_isDirty = True
       End If
+      End Using
    End Sub
 
    Private Sub ImportText(ByVal strFilepath As String)
