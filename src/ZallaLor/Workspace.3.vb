@@ -1069,8 +1069,12 @@ Partial Friend Class Workspace
         ' runs downward. For example, (18, -18) below puts the text 18 pixels from the left edge
         ' and 18 pixels from the top.
         e.Graphics.RotateTransform(90)
+        If myFont IsNot Nothing Then myFont.Dispose()
         myFont = New Font(Me.PanelHideRightTitle.Font, FontStyle.Regular)
-        e.Graphics.DrawString("Activities", myFont, New Pen(Me.PanelHideRightTitle.ForeColor).Brush, 18, -18)
+        Using objBrush As New SolidBrush(Me.PanelHideRightTitle.ForeColor)
+            e.Graphics.DrawString("Activities", myFont, objBrush, 18, -18)
+        End Using
+        myFont.Dispose()
 
     End Sub
 
