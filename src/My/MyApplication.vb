@@ -49,6 +49,12 @@ Namespace My
 
         Private Sub MyApplication_UnhandledException(sender As Object, e As Microsoft.VisualBasic.ApplicationServices.UnhandledExceptionEventArgs) Handles Me.UnhandledException
             My.Forms.Workspace.Cursor = Cursors.Default
+            ' A load cut short by the error leaves its flags set; they are cleared so the toolbars,
+            ' tabs and activity settings respond again.
+            My.Forms.Workspace.LoadingActivity = False
+            My.Forms.Workspace.LoadingSavedActivity = False
+            My.Forms.Workspace.BlockToolbarEvents = False
+            My.Forms.Workspace.AllowTabProcessing = True
             ExceptionHandler.HandleException(e.Exception)
             ' Keeps the application running after the error is reported.
             e.ExitApplication = False
