@@ -80,6 +80,22 @@ Public Class FileTests
         Assert.Equal(tabs - 1, objWorkspace.TabControl.TabPages.Count)
         Assert.DoesNotContain(objActivity, objWorkspace.Activities)
         Assert.Equal(shown + 2, Ui.DialogsShown.Count)
+
+        ' A file handed on twice by later starts opens two tabs of one title. Closing the second
+        ' keeps the first.
+        Dim filePath As String = TempFile(".bng")
+        Dim first As Activity = Nothing
+        Dim second As Activity = Nothing
+        Ui.Run(Sub()
+                   objActivity.SaveActivityData(filePath)
+                   objWorkspace.OpenWithFile(filePath)
+                   first = objWorkspace.ActiveActivity
+                   objWorkspace.OpenWithFile(filePath)
+                   second = objWorkspace.ActiveActivity
+                   objWorkspace.CloseToolStripMenuItem.PerformClick()
+               End Sub)
+        Assert.Contains(first, objWorkspace.Activities)
+        Assert.DoesNotContain(second, objWorkspace.Activities)
     End Sub
 
     ''' <summary>Prints the activity through the Print command into page images.</summary>

@@ -826,7 +826,7 @@ Partial Friend Class Workspace
 
         'Remove the activity from our activity collection of open activities
         For iActivityCount As Integer = 0 To Activities.Count - 1
-            If Activities.Item(iActivityCount).ActivityTitle = strActivityName Then
+            If Activities.Item(iActivityCount) Is ActiveActivity Then
 
                 'Remove the activity from or collection of open activitys
                 Activities.RemoveAt(iActivityCount) ' Removes the Activity from the Acivities collection
