@@ -121,8 +121,9 @@ Public Class ContentEditorTests
     <Fact>
     Public Sub ImportFillsTheFreeSlotsFromTextAndWordListFiles()
         Dim objCustom As CustomActivity = NewCustom()
-        ' A line is answer|question, or answer|level|class|question.
-        Dim pairs As String = TempFile(".txt", "4|2+2" & vbCrLf & vbCrLf & "9|3x3" & vbCrLf)
+        ' A line is answer|question, or answer|level|class|question. A line of an answer alone
+        ' leaves its question cell unset, and the later imports pass over that slot.
+        Dim pairs As String = TempFile(".txt", "4|2+2" & vbCrLf & vbCrLf & "9|3x3" & vbCrLf & "7" & vbCrLf)
         Dim fields As String = TempFile(".txt", "cat|1|noun|a pet that purrs" & vbCrLf)
         Dim wordList As String = TempFile(".vwl", "<WordList><Item><Word>dog</Word><Level>1</Level><Classification>noun</Classification><Clue>a pet that barks</Clue></Item></WordList>")
         Dim imported As New List(Of String)
@@ -140,10 +141,10 @@ Public Class ContentEditorTests
                                                           Click(editor, editor.DoneToolStripButton)
                                                       End Sub)
 
-        ' Pair 2 was taken, so the three files fill pairs 1, 3, 4 and 5 of row 1, and row 2 stays empty.
-        Assert.Equal({"2+2", "4", "typed", "", "3x3", "9", "a pet that purrs", "cat", "a pet that barks", "dog", "|"}, imported)
-        Assert.Equal("a pet that barks", objCustom.DataColumns(4).DataItems(0).Question)
-        Assert.Equal("dog", objCustom.DataColumns(4).DataItems(0).Answer)
+        ' Pair 2 was taken, so the three files fill pairs 1, 3, 4 and 5 of row 1 and pair 1 of row 2.
+        Assert.Equal({"2+2", "4", "typed", "", "3x3", "9", Nothing, "7", "a pet that purrs", "cat", "a pet that barks|dog"}, imported)
+        Assert.Equal("a pet that purrs", objCustom.DataColumns(4).DataItems(0).Question)
+        Assert.Equal("dog", objCustom.DataColumns(0).DataItems(1).Answer)
     End Sub
 
     <Fact>

@@ -435,7 +435,7 @@ Public Class DataGrid
       ' Fills row by row, left to right across the five pairs. An occupied slot decrements
       ' intCounter, so the same line is tried in the next slot.
       For intCounter = 0 To TotalCellLimit - 1
-         If CType(GridControl2.DataRows(ListCount), CellRow).Cells(CellCount).Value.ToString = "" And CType(GridControl2.DataRows(ListCount), CellRow).Cells(CellCount + 1).Value.ToString = "" Then
+         If CStr(CType(GridControl2.DataRows(ListCount), CellRow).Cells(CellCount).Value) = "" And CStr(CType(GridControl2.DataRows(ListCount), CellRow).Cells(CellCount + 1).Value) = "" Then
             CType(GridControl2.DataRows(ListCount), CellRow).Cells(CellCount).Value = strSpacer(intCounter)
             CType(GridControl2.DataRows(ListCount), CellRow).Cells(CellCount + 1).Value = strAnswerSpacer(intCounter)
          Else : intCounter -= 1
@@ -488,7 +488,7 @@ Public Class DataGrid
       End If
       CellCount = 1
       For intCounter = 0 To objTable.Rows.Count - 1
-         If CType(GridControl2.DataRows(ListCount), CellRow).Cells(CellCount).Value.ToString = "" And CType(GridControl2.DataRows(ListCount), CellRow).Cells(CellCount + 1).Value.ToString = "" Then
+         If CStr(CType(GridControl2.DataRows(ListCount), CellRow).Cells(CellCount).Value) = "" And CStr(CType(GridControl2.DataRows(ListCount), CellRow).Cells(CellCount + 1).Value) = "" Then
             ' The Clue column becomes the question and the Word column becomes the answer.
             CType(GridControl2.DataRows(ListCount), CellRow).Cells(CellCount).Value = objTable.Rows(intCounter)(3).ToString
             CType(GridControl2.DataRows(ListCount), CellRow).Cells(CellCount + 1).Value = objTable.Rows(intCounter)(0).ToString
