@@ -64,9 +64,9 @@ Module MExceptionHandler
                 ' Find the double slash in the call stack
                 ' -------------------------------------------------------------------
                 intColonPosition = ex.StackTrace.IndexOf("\")
-                ' Both positions come from the full trace. The text between the first backslash
-                ' and the last colon is left out of the report.
-                intRightAnglePosition = ex.StackTrace.LastIndexOf(":")
+                ' The colon is the first one after that backslash, the one before the first
+                ' frame's line number. Only the first frame's path is left out of the report.
+                intRightAnglePosition = ex.StackTrace.IndexOf(":", intColonPosition)
                 ' Keeps the text up to two characters before the first backslash. For example, a
                 ' backslash at index 20 keeps characters 0 to 17. With no backslash, IndexOf gives
                 ' -1, the length is negative and Substring throws. The Catch then keeps the whole
