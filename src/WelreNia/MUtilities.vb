@@ -334,7 +334,7 @@ Module MUtilities
         ' the first argument and returns the resulting word, which is discarded here. It affects
         ' only the calling thread. If msvcr71.dll cannot be loaded, this throws
         ' DllNotFoundException, which this Sub does not catch.
-        _controlfp(-5, &H80001F)
+        _controlfp(-1, &H80001F)
 
     End Sub
 
