@@ -817,10 +817,6 @@ Partial Friend Class Workspace
 
         If ActiveActivity Is Nothing Then Exit Sub
 
-        'Variable to hold the active activities title
-        Dim strActivityName As String
-        strActivityName = ActiveActivity.ActivityTitle
-
         'First, shut down the active activity
         ActiveActivity.Close()
 
